@@ -54,12 +54,21 @@ Public Class BarcodeTests
         End Using
     End Sub
 
+    ' The window's place and size on the screen: X, Y, WIDTH and HEIGHT.
+    Private Shared Function Geometry(window As String) As Dictionary(Of String, Integer)
+        Return Run("xdotool getwindowgeometry --shell " & window).Split(ControlChars.Lf).Select(Function(line) line.Split("="c)).
+            ToDictionary(Function(pair) pair(0), Function(pair) CInt(pair(1)))
+    End Function
+
     ' Clicks the middle of a control of the program's window, placed as on a form made here and scaled
     ' to the window's width.
-    Private Shared Sub Click(window As String, control As Control)
-        Dim scale = CDbl(Run("xdotool getwindowgeometry --shell " & window & " | sed -n s/WIDTH=//p")) / control.FindForm().ClientSize.Width
-        Run(String.Format("xdotool mousemove --window {0} {1} {2} sleep 0.3 mousedown 1 sleep 0.2 mouseup 1 sleep 1", window,
-                          CInt((control.Left + control.Width / 2) * scale), CInt((control.Top + control.Height / 2) * scale)))
+    Private Shared Sub Click(window As String, pick As Func(Of Barcode.frm_Barcode, Control))
+        Using form As New Barcode.frm_Barcode
+            Dim control = pick(form)
+            Dim scale = Geometry(window)("WIDTH") / form.ClientSize.Width
+            Run(String.Format("xdotool mousemove --window {0} {1} {2} sleep 0.3 mousedown 1 sleep 0.2 mouseup 1 sleep 1", window,
+                              CInt((control.Left + control.Width / 2) * scale), CInt((control.Top + control.Height / 2) * scale)))
+        End Using
     End Sub
 
     <Fact>
@@ -121,9 +130,7 @@ Public Class BarcodeTests
     Public Sub ExitEndsTheProgram()
         Launch(AppDomain.CurrentDomain.BaseDirectory,
                Sub(window, program)
-                   Using form As New Barcode.frm_Barcode
-                       Click(window, form.Button2)
-                   End Using
+                   Click(window, Function(form) form.Button2)
                    Assert.True(program.WaitForExit(10000))
                End Sub)
     End Sub
@@ -137,9 +144,10 @@ Public Class BarcodeTests
         Next
         Launch(folder,
                Sub(window, program)
-                   Using form As New Barcode.frm_Barcode, shot As New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
-                       Click(window, form.btn_Encode)
-                       Graphics.FromImage(shot).CopyFromScreen(0, 0, 0, 0, shot.Size)
+                   Click(window, Function(form) form.btn_Encode)
+                   Dim bounds = Geometry(window)
+                   Using shot As New Bitmap(bounds("WIDTH"), bounds("HEIGHT"))
+                       Graphics.FromImage(shot).CopyFromScreen(bounds("X"), bounds("Y"), 0, 0, shot.Size)
                        Assert.Matches("^[0-9]{8}$", Decode(shot))
                    End Using
                End Sub)
@@ -149,9 +157,7 @@ Public Class BarcodeTests
     Public Sub AuthorsLinkHandsItsAddressToTheBrowser()
         Launch(AppDomain.CurrentDomain.BaseDirectory,
                Sub(window, program)
-                   Using form As New Barcode.frm_Barcode
-                       Click(window, form.LinkLabel1)
-                   End Using
+                   Click(window, Function(form) form.LinkLabel1)
                    program.Kill()
                    Assert.Contains("xdg-open: http://www.author.example", program.StandardOutput.ReadToEnd())
                End Sub)
