@@ -74,6 +74,11 @@ Public Class BarcodeTests
     <Fact>
     Public Sub StartOpensTheMainWindowWithTheVersionInItsTitle()
         Launch(AppDomain.CurrentDomain.BaseDirectory, Sub(window, program) Assert.False(program.HasExited))
+        ' The main window opens in random mode, showing the startup picture from My.Resources.
+        Using form = Shown()
+            Assert.True(form.chk_Random.Checked And form.txt_Encode.ReadOnly)
+            Assert.Equal(New Size(271, 134), form.pic_Barcode.Image.Size)
+        End Using
     End Sub
 
     <Fact>
