@@ -13,9 +13,15 @@ Public Class frm_Barcode
             txt_Encode.Text = rand
         End If
 
-        ' Empty input keeps the previous barcode image shown.
+        ' Empty input, or text that Code 128 can't hold, keeps the previous barcode image shown.
         If txt_Encode.Text <> "" Then
-            pic_Barcode.Image = writer.Write(txt_Encode.Text)
+            Try
+                Dim previous = pic_Barcode.Image
+                pic_Barcode.Image = writer.Write(txt_Encode.Text)
+                previous.Dispose()
+            Catch ex As ArgumentException
+                MessageBox.Show("لا يمكن إنشاء الباركود من هذا النص")
+            End Try
         End If
 
         If chk_Random.Checked = False Then

@@ -20,6 +20,22 @@ Public Class BarcodeTests
         Return If(result Is Nothing, Nothing, result.Text)
     End Function
 
+    ' Clicks a button of the form and closes the message box that the click shows, if it shows one.
+    Private Shared Function ShowsABox(form As Form, button As Button) As Boolean
+        Dim shownBox As Form = Nothing
+        Using timer As New Timer With {.Interval = 300}
+            AddHandler timer.Tick, Sub()
+                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToArray()
+                                           shownBox = box
+                                           box.Close()
+                                       Next
+                                   End Sub
+            timer.Start()
+            button.PerformClick()
+        End Using
+        Return shownBox IsNot Nothing
+    End Function
+
     Private Shared Function Run(command As String) As String
         Dim info As New ProcessStartInfo("sh", "-c '" & command & "'") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using shell = Process.Start(info)
@@ -90,7 +106,7 @@ Public Class BarcodeTests
     End Sub
 
     <Fact>
-    Public Sub TypedModeEncodesTheTextAndAnEmptyBoxKeepsThePicture()
+    Public Sub TypedModeEncodesTheTextAndAnEmptyBoxOrBadTextKeepsThePicture()
         Using form = Shown()
             form.chk_Random.Checked = False
             Assert.False(form.txt_Encode.ReadOnly)
@@ -102,6 +118,10 @@ Public Class BarcodeTests
             form.txt_Encode.Text = ""
             form.btn_Encode.PerformClick()
             Assert.Same(shown, form.pic_Barcode.Image)
+            ' Arabic-Indic digits are outside Code 128: the program says so and keeps the picture.
+            form.txt_Encode.Text = "١٢٣"
+            Assert.True(ShowsABox(form, form.btn_Encode))
+            Assert.Same(shown, form.pic_Barcode.Image)
             form.chk_Random.Checked = True
             Assert.True(form.txt_Encode.ReadOnly)
         End Using
@@ -111,23 +131,14 @@ Public Class BarcodeTests
     Public Sub SaveWritesTheShownBarcodeAsJpegAndSaysSo()
         Dim file = FileIO.SpecialDirectories.Desktop & "\Barcode.jpg"
         IO.File.Delete(file)
-        Dim shownBox As Form = Nothing
-        Using form = Shown(), timer As New Timer With {.Interval = 300}
-            AddHandler timer.Tick, Sub()
-                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToArray()
-                                           shownBox = box
-                                           box.Close()
-                                       Next
-                                   End Sub
+        Using form = Shown()
             form.btn_Encode.PerformClick()
-            timer.Start()
-            form.btn_SaveBarcode.PerformClick()
+            Assert.True(ShowsABox(form, form.btn_SaveBarcode))
             Using saved = Image.FromFile(file)
                 Assert.Equal(Imaging.ImageFormat.Jpeg, saved.RawFormat)
                 Assert.Equal(form.txt_Encode.Text, Decode(saved))
             End Using
         End Using
-        Assert.NotNull(shownBox)
     End Sub
 
     <Fact>
