@@ -7,10 +7,9 @@ Namespace My
         End Sub
 
         Private Function ResolveAssemblies(sender As Object, e As ResolveEventArgs) As Reflection.Assembly
-            Dim thisAssembly As Reflection.AssemblyName
-            thisAssembly = New System.Reflection.AssemblyName(e.Name)
+            Dim requestedName As New Reflection.AssemblyName(e.Name)
             ' Version and culture are ignored.
-            Select Case thisAssembly.Name
+            Select Case requestedName.Name
                 Case "zxing"
                     Return System.Reflection.Assembly.Load(My.Resources.zxing)
             End Select
